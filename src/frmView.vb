@@ -1,0 +1,92 @@
+Imports InTheHand.AdoceNet
+
+Partial Public Class frmView
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Dim cn As Connection
+
+    Private Sub frmView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' Description:  Displays data for a specified record in 
+        '               the database. The record which is displayed is
+        '               the currently selected record in frmMovies.
+
+
+        cn = New Connection 'initialize the Connection variable, cn
+        Dim path As String 'storage for pathway of .cdb
+        ' Movies.cdb must sit in the same folder as the running program.
+        path = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+        cn.Open(path & "\Movies.cdb") 'Open the connection
+
+
+        Dim rsSearch As New Recordset
+        Dim sSearch As String
+        ' Substring match: several titles may match and only the first row is shown, and an empty
+        ' SelectedMovie matches all. Doubled quotes keep apostrophes in titles inside the SQL
+        ' string.
+        sSearch = "SELECT * FROM Movies Where Title like '*" & Replace(SelectedMovie, "'", "''") & "*'"
+        rsSearch.Open(sSearch, cn, LockType.Optimistic, System.Data.CommandType.Text)
+
+        Dim dirProd As String
+        Dim td As String
+        Dim category As String
+        Dim ownership As String
+        Dim media As String
+        Dim rat As String
+        Dim review As String
+        Dim starred As String
+        Dim stars As String
+
+        ' Fields are read by position, so Movies columns 1 to 9 must keep this order.
+        td = rsSearch.Fields(1).ToString
+        lblTitle.Text = td
+        category = rsSearch.Fields(2).ToString
+        lblCategory.Text = category
+        starred = rsSearch.Fields(3).ToString
+        lblStarring.Text = starred
+        dirProd = rsSearch.Fields(4).ToString
+        lblDirProd.Text = dirProd
+        ownership = rsSearch.Fields(5).ToString
+        lblOwn.Text = ownership
+        media = rsSearch.Fields(6).ToString
+        lblMedia.Text = media
+        rat = rsSearch.Fields(7).ToString
+        lblRating.Text = rat
+        stars = rsSearch.Fields(8).ToString
+        lblStars.Text = stars
+        review = rsSearch.Fields(9).ToString
+        lblReview.Text = review
+
+        ' The recordset closes before the connection it was opened on.
+        rsSearch.Close()
+        cn.Close()
+
+    End Sub
+
+    Private Sub VScrollBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VScrollBar1.ValueChanged
+        ' A scroll value of 40 sets Panel1.Top to -40, which shifts the details up.
+        Panel1.Top = -1 * VScrollBar1.Value
+    End Sub
+
+    ''' <summary>
+    ''' Edit and Delete only show this message.
+    ''' </summary>
+    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        MsgBox("Buy the full version for all the functionality", , "Stor-a-Movie")
+
+    End Sub
+
+
+    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+        MsgBox("Buy the full version for all the functionality", , "Stor-a-Movie")
+    End Sub
+End Class
