@@ -67,6 +67,7 @@ Public Class Recordset
     ''' </summary>
     Public Sub Open(ByVal source As String, ByVal connection As Connection, ByVal lock As LockType, ByVal type As CommandType)
         adapter = New SqliteDataAdapter(Wildcards(source), connection.Database)
+        ' The builder attaches itself to the adapter and gives Update its INSERT and UPDATE.
         Dim builder As New SqliteCommandBuilder(adapter)
         table = New DataTable(source)
         adapter.Fill(table)

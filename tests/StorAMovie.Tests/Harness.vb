@@ -89,7 +89,8 @@ Module Harness
     End Function
 
     ''' <summary>
-    ''' Runs act, which has to end in a MsgBox; closes the box and gives its text.
+    ''' Runs act, which has to end in a MsgBox; closes the box and gives its text, which Mono's
+    ''' MessageBoxForm keeps in msgbox_text.
     ''' </summary>
     Public Function MsgBoxText(ByVal act As Action) As String
         Dim text As String = Nothing
