@@ -15,10 +15,10 @@ Public Class frmEdit
     End Sub
 
     ''' <summary>
-    ''' Runs on every activation, not just the first, and each run reloads the record into the
-    ''' controls.
+    ''' Loads the record into the controls once, when the form opens, so that a later activation,
+    ''' such as the return from a message box, keeps what was typed.
     ''' </summary>
-    Private Sub frmEdit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cn = New Connection
         Dim appPath As String
         Dim strSQL As String
@@ -37,9 +37,9 @@ Public Class frmEdit
         cn.Open(appPath & "\Movies.cdb")
 
         rs = New Recordset
-        ' The asterisks are the LIKE wildcards here, so any title containing the selected name
-        ' matches. Doubling quotes keeps an apostrophe from ending the string literal.
-        strSQL = "SELECT * FROM Movies Where Title like '*" & Replace(mdMovies.SelectedMovie, "'", "''") & "*'"
+        ' With no wildcards Like matches only the selected title itself. Doubling quotes keeps an
+        ' apostrophe from ending the string literal.
+        strSQL = "SELECT * FROM Movies Where Title like '" & Replace(mdMovies.SelectedMovie, "'", "''") & "'"
 
         rs.Open(strSQL, cn, 3, CommandType.Text)
         ' Fields 1 to 9 are read by position, so the Movies column order must stay Title through
@@ -98,8 +98,8 @@ Public Class frmEdit
         cn.Open(appPath & "\Movies.cdb")
 
         rs = New Recordset
-        ' Must match the query in frmEdit_Activated so the save updates the row that was loaded.
-        strSQL = "SELECT * FROM Movies Where Title like '*" & Replace(mdMovies.SelectedMovie, "'", "''") & "*'"
+        ' Must match the query in frmEdit_Load so the save updates the row that was loaded.
+        strSQL = "SELECT * FROM Movies Where Title like '" & Replace(mdMovies.SelectedMovie, "'", "''") & "'"
 
         rs.Open(strSQL, cn, 3, CommandType.Text)
 
@@ -125,6 +125,8 @@ Public Class frmEdit
 
         rs.Fields(9).Value = txtReview.Text
         rs.Update()
+        rs.Close()
+        cn.Close()
         Me.Close()
 
     End Sub

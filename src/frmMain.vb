@@ -36,6 +36,8 @@ Public Class frmMain
     End Sub
 
     Private Sub dgMovies_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgMovies.Click
+        ' An empty list has no current row, so there is no movie to view.
+        If BindingContext(dgMovies.DataSource).Count = 0 Then Exit Sub
         ' Column 0 is Title in every query this form binds, so Item(row, 0) is the selected
         ' movie's title.
         mdMovies.SelectedIndex = dgMovies.CurrentRowIndex
@@ -54,6 +56,8 @@ Public Class frmMain
     ''' Filters the list by category, and also by ownership when cboOwn has a selection.
     ''' </summary>
     Private Sub cboCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCategory.SelectedIndexChanged
+        ' The connection of the list shown before is closed before the next one opens.
+        If Not cn Is Nothing Then cn.Close()
         cn = New Connection()
         ' CodeBase is the executable's full path. GetDirectoryName drops the file name, so
         ' "\Program Files\App\App.exe" gives "\Program Files\App" and the database is expected
@@ -136,6 +140,7 @@ Public Class frmMain
     ''' Filters the list by ownership, and also by category when cboCategory has a selection.
     ''' </summary>
     Private Sub cboOwn_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOwn.SelectedIndexChanged
+        If Not cn Is Nothing Then cn.Close()
         cn = New Connection()
         Dim DataDir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.GetName.CodeBase)
         cn.Open(DataDir + "\" + "Movies.cdb")
@@ -205,6 +210,7 @@ Public Class frmMain
     Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Activated runs every time this form regains focus, including after frmSearch or frmView
         ' closes, so the list is reloaded each time.
+        If Not cn Is Nothing Then cn.Close()
         cn = New Connection()
         Dim DataDir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.GetName.CodeBase)
         cn.Open(DataDir + "\" + "Movies.cdb")

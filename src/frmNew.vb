@@ -69,6 +69,8 @@ Public Class frmNew
             End If
             rsMovies.Fields(9).Value = txtReview.Text
             rsMovies.Update()
+            rsMovies.Close()
+            cn.Close()
             txtTitle.Text = ""
             cboCategory.SelectedItem = ""
             txtStarring.Text = ""

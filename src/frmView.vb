@@ -30,10 +30,9 @@ Partial Public Class frmView
 
         Dim rsSearch As New Recordset
         Dim sSearch As String
-        ' Substring match: several titles may match and only the first row is shown, and an empty
-        ' SelectedMovie matches all. Doubled quotes keep apostrophes in titles inside the SQL
-        ' string.
-        sSearch = "SELECT * FROM Movies Where Title like '*" & Replace(SelectedMovie, "'", "''") & "*'"
+        ' With no wildcards Like matches only the selected title itself. Doubled quotes keep
+        ' apostrophes in titles inside the SQL string.
+        sSearch = "SELECT * FROM Movies Where Title like '" & Replace(SelectedMovie, "'", "''") & "'"
         rsSearch.Open(sSearch, cn, LockType.Optimistic, System.Data.CommandType.Text)
 
         Dim dirProd As String

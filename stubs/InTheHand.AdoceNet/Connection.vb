@@ -5,6 +5,11 @@ Imports Mono.Data.Sqlite
 Public Class Connection
 
     Friend Database As SqliteConnection
+    ''' <summary>
+    ''' The commands of the recordsets opened on this connection: SQLite keeps the file open until
+    ''' they are disposed, so Close disposes them first.
+    ''' </summary>
+    Friend Commands As New List(Of IDisposable)
 
     ''' <summary>
     ''' Opens the file at path: a plain path as on the device, or the unescaped file: URI that
@@ -21,6 +26,9 @@ Public Class Connection
     End Sub
 
     Public Sub Close()
+        For Each command As IDisposable In Commands
+            command.Dispose()
+        Next
         Database.Close()
     End Sub
 

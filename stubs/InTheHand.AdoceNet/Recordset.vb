@@ -69,6 +69,8 @@ Public Class Recordset
         adapter = New SqliteDataAdapter(Wildcards(source), connection.Database)
         ' The builder attaches itself to the adapter and gives Update its INSERT and UPDATE.
         Dim builder As New SqliteCommandBuilder(adapter)
+        connection.Commands.Add(builder)
+        connection.Commands.Add(adapter.SelectCommand)
         table = New DataTable(source)
         adapter.Fill(table)
         ' The grid's copy: no new-row line and read-only columns. Mono's grid still opens a cell's

@@ -12,6 +12,7 @@ Public Class JobTests
     Private Shared ReadOnly Zulu() As String = {"Zulu", "War", "Michael Caine", "Cy Endfield", "Y", "DVD", "NR", "4", "Rorke's Drift"}
     Private Shared ReadOnly Patton() As String = {"Patton", "War", "George C. Scott", "Franklin Schaffner", "N", "VHS", "PG", "5", "A general"}
     Private Shared ReadOnly Alien() As String = {"Alien", "Sci-Fi", "Sigourney Weaver", "Ridley Scott", "N", "DVD", "R", "5", "In space"}
+    Private Shared ReadOnly Aliens() As String = {"Aliens", "Action", "Michael Biehn", "James Cameron", "Y", "VHS", "R", "4", "Marines"}
     Private Shared ReadOnly Brazil() As String = {"Brazil", "Comedy", "Jonathan Pryce", "Terry Gilliam", "Y", "DVD", "R", "4", "Ducts"}
     Private Shared ReadOnly Airplane() As String = {"Airplane!", "Comedy", "Leslie Nielsen", "Jim Abrahams", "N", "VHS", "PG", "3", "Surely"}
     Private Shared ReadOnly Heat() As String = {"Heat", "Action", "Al Pacino", "Michael Mann", "Y", "DVD", "R", "5", "A bank job"}
@@ -39,9 +40,16 @@ Public Class JobTests
 
     Private Shared Function View(ByVal main As frmMain, ByVal row As Integer) As frmView
         main.dgMovies.CurrentRowIndex = row
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.dgMovies, {EventArgs.Empty})
+        Raise(main.dgMovies, "OnClick")
         Return Opened(Of frmView)()
     End Function
+
+    ''' <summary>
+    ''' Raises an event of a control as a user's click or return to a form would.
+    ''' </summary>
+    Private Shared Sub Raise(ByVal control As Control, ByVal onEvent As String)
+        control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
 
     Private Shared Sub Search(ByVal main As frmMain, ByVal text As String, ByVal field As Func(Of frmSearch, RadioButton))
         main.bnSearch.PerformClick()
@@ -166,8 +174,15 @@ Public Class JobTests
 
     <Fact>
     Public Sub ViewShowsTheClickedMoviesNineFields()
-        Dim form = View(StartMain(), 1)
-        Assert.Equal(Patton, {form.lblTitle.Text, form.lblCategory.Text, form.lblStarring.Text, form.lblDirProd.Text, form.lblOwn.Text, form.lblMedia.Text, form.lblRating.Text, form.lblStars.Text, form.lblReview.Text})
+        NewDatabase(Aliens, Alien)
+        Dim main = StartMain()
+        main.cboCategory.SelectedItem = "War"
+        AssertListed(main)
+        Raise(main.dgMovies, "OnClick")
+        Assert.Empty(Application.OpenForms.OfType(Of frmView))
+        main.MenuItem1.PerformClick()
+        Dim form = View(main, 1)
+        Assert.Equal(Alien, {form.lblTitle.Text, form.lblCategory.Text, form.lblStarring.Text, form.lblDirProd.Text, form.lblOwn.Text, form.lblMedia.Text, form.lblRating.Text, form.lblStars.Text, form.lblReview.Text})
         form.VScrollBar1.Value = 40
         Assert.Equal(-40, form.Panel1.Top)
     End Sub
@@ -214,15 +229,19 @@ Public Class JobTests
 
     <Fact>
     Public Sub EditLoadsTheSelectedMovieAndWritesItBack()
-        mdMovies.SelectedMovie = "Patton"
+        NewDatabase(Zulu, Aliens, Alien)
+        mdMovies.SelectedMovie = "Alien"
         Dim form As New frmEdit
         form.Show()
         Pump(Function() form.txtTitle.Text <> "")
-        Assert.Equal(Patton, Fields(form).Select(Function(c) c.Text))
+        Assert.Equal(Alien, Fields(form).Select(Function(c) c.Text))
         AssertRefused(Fields(form), form.cmdSave)
-        Enter(Fields(form), Heat)
+        ' The form is activated again once the refusal is closed, and what was typed stays.
+        Raise(form, "OnActivated")
+        Assert.Equal(Heat.Take(4), Fields(form).Select(Function(c) c.Text).Take(4))
+        form.cboOwn.SelectedItem = "Y"
         form.cmdSave.PerformClick()
-        Assert.Equal({Zulu, Heat, Alien, Brazil, Airplane}, StoredRows())
+        Assert.Equal({Zulu, Aliens, Heat}, StoredRows())
     End Sub
 
     <Fact>
