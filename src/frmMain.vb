@@ -43,13 +43,13 @@ Public Class frmMain
         mdMovies.SelectedIndex = dgMovies.CurrentRowIndex
         ' Both values are stored in mdMovies before frmView is created.
         mdMovies.SelectedMovie = dgMovies.Item(mdMovies.SelectedIndex, 0)
-        Dim frmView0 As New frmView
-        frmView0.Show()
+        Dim frm As New frmView
+        frm.Show()
     End Sub
 
     Private Sub bnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnSearch.Click
-        Dim frmSearch0 As New frmSearch
-        frmSearch0.Show()
+        Dim frm As New frmSearch
+        frm.Show()
     End Sub
 
     ''' <summary>
@@ -203,8 +203,8 @@ Public Class frmMain
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
-        Dim frmAbout0 As New frmAbout
-        frmAbout0.Show()
+        Dim frm As New frmAbout
+        frm.Show()
     End Sub
 
     Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated

@@ -18,7 +18,7 @@ Partial Public Class frmView
 
         ' Description:  Displays data for a specified record in 
         '               the database. The record which is displayed is
-        '               the currently selected record in frmMovies.
+        '               the currently selected record in frmMain.
 
 
         cn = New Connection 'initialize the Connection variable, cn
