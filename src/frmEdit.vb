@@ -41,7 +41,7 @@ Public Class frmEdit
         ' apostrophe from ending the string literal.
         strSQL = "SELECT * FROM Movies Where Title like '" & Replace(mdMovies.SelectedMovie, "'", "''") & "'"
 
-        rs.Open(strSQL, cn, 3, CommandType.Text)
+        rs.Open(strSQL, cn, LockType.adLockOptimistic, CommandType.Text)
         ' Fields 1 to 9 are read by position, so the Movies column order must stay Title through
         ' Review; cmdSave_Click writes the same positions.
         strTitle = rs.Fields(1).ToString
@@ -101,7 +101,7 @@ Public Class frmEdit
         ' Must match the query in frmEdit_Load so the save updates the row that was loaded.
         strSQL = "SELECT * FROM Movies Where Title like '" & Replace(mdMovies.SelectedMovie, "'", "''") & "'"
 
-        rs.Open(strSQL, cn, 3, CommandType.Text)
+        rs.Open(strSQL, cn, LockType.adLockOptimistic, CommandType.Text)
 
         rs.Fields(1).Value = txtTitle.Text
         rs.Fields(2).Value = cboCategory.SelectedItem

@@ -46,7 +46,7 @@ Public Class frmNew
             Dim rsMovies As New Recordset
             Dim sqlNew As String = "SELECT * FROM Movies "
 
-            rsMovies.Open(sqlNew, cn, 3, 1)
+            rsMovies.Open(sqlNew, cn, LockType.adLockOptimistic, CommandType.Text)
             rsMovies.AddNew()
 
             ' Columns are set by position, so the Movies table must keep this order; index 0 is
