@@ -23,15 +23,6 @@ Public Class frmEdit
         Dim appPath As String
         Dim strSQL As String
         Dim rs As Recordset
-        Dim strReview As String
-        Dim strTitle As String
-        Dim strCategory As String
-        Dim strStarring As String
-        Dim strDirProd As String
-        Dim strOwn As String
-        Dim strMedia As String
-        Dim strRating As String
-        Dim strStars As String
         appPath = System.IO.Path.GetDirectoryName( _
             System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
         cn.Open(appPath & "\Movies.cdb")
@@ -44,24 +35,15 @@ Public Class frmEdit
         rs.Open(strSQL, cn, LockType.adLockOptimistic, CommandType.Text)
         ' Fields 1 to 9 are read by position, so the Movies column order must stay Title through
         ' Review; cmdSave_Click writes the same positions.
-        strTitle = rs.Fields(1).ToString
-        txtTitle.Text = strTitle
-        strCategory = rs.Fields(2).ToString
-        cboCategory.Text = strCategory
-        strStarring = rs.Fields(3).ToString
-        txtStarring.Text = strStarring
-        strDirProd = rs.Fields(4).ToString
-        txtDirProd.Text = strDirProd
-        strOwn = rs.Fields(5).ToString
-        cboOwn.Text = strOwn
-        strMedia = rs.Fields(6).ToString
-        cboMedia.Text = strMedia
-        strRating = rs.Fields(7).ToString
-        cboRating.Text = strRating
-        strStars = rs.Fields(8).ToString
-        cboStars.Text = strStars
-        strReview = rs.Fields(9).ToString
-        txtReview.Text = strReview
+        txtTitle.Text = rs.Fields(1).ToString
+        cboCategory.Text = rs.Fields(2).ToString
+        txtStarring.Text = rs.Fields(3).ToString
+        txtDirProd.Text = rs.Fields(4).ToString
+        cboOwn.Text = rs.Fields(5).ToString
+        cboMedia.Text = rs.Fields(6).ToString
+        cboRating.Text = rs.Fields(7).ToString
+        cboStars.Text = rs.Fields(8).ToString
+        txtReview.Text = rs.Fields(9).ToString
 
         rs.Close()
         cn.Close()

@@ -35,35 +35,16 @@ Partial Public Class frmView
         sSearch = "SELECT * FROM Movies Where Title like '" & Replace(SelectedMovie, "'", "''") & "'"
         rsSearch.Open(sSearch, cn, LockType.Optimistic, System.Data.CommandType.Text)
 
-        Dim dirProd As String
-        Dim td As String
-        Dim category As String
-        Dim ownership As String
-        Dim media As String
-        Dim rat As String
-        Dim review As String
-        Dim starred As String
-        Dim stars As String
-
         ' Fields are read by position, so Movies columns 1 to 9 must keep this order.
-        td = rsSearch.Fields(1).ToString
-        lblTitle.Text = td
-        category = rsSearch.Fields(2).ToString
-        lblCategory.Text = category
-        starred = rsSearch.Fields(3).ToString
-        lblStarring.Text = starred
-        dirProd = rsSearch.Fields(4).ToString
-        lblDirProd.Text = dirProd
-        ownership = rsSearch.Fields(5).ToString
-        lblOwn.Text = ownership
-        media = rsSearch.Fields(6).ToString
-        lblMedia.Text = media
-        rat = rsSearch.Fields(7).ToString
-        lblRating.Text = rat
-        stars = rsSearch.Fields(8).ToString
-        lblStars.Text = stars
-        review = rsSearch.Fields(9).ToString
-        lblReview.Text = review
+        lblTitle.Text = rsSearch.Fields(1).ToString
+        lblCategory.Text = rsSearch.Fields(2).ToString
+        lblStarring.Text = rsSearch.Fields(3).ToString
+        lblDirProd.Text = rsSearch.Fields(4).ToString
+        lblOwn.Text = rsSearch.Fields(5).ToString
+        lblMedia.Text = rsSearch.Fields(6).ToString
+        lblRating.Text = rsSearch.Fields(7).ToString
+        lblStars.Text = rsSearch.Fields(8).ToString
+        lblReview.Text = rsSearch.Fields(9).ToString
 
         ' The recordset closes before the connection it was opened on.
         rsSearch.Close()
