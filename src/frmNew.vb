@@ -25,14 +25,6 @@ Public Class frmNew
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        Dim rs As Recordset
-        Dim strData As String
-        Dim strConn As String
-        Dim x As Integer
-        Dim strMedia As String
-        Dim strRating As String
-        Dim strMyStars As String
-
         ' Trim makes a title of only spaces count as empty.
         If (Trim(txtTitle.Text) = "") Or (cboCategory.SelectedIndex = -1) Or (cboOwn.SelectedIndex = -1) Then
             MsgBox("Must enter Title, Category and Own to save", , "Stor-a-Movie")
